@@ -463,7 +463,7 @@ Public Class FormMain
             FormGraph.ShowDialog()
         ElseIf e.Button Is ToolBarButton9 Then        '問題の検索
             Call SoundStart("Click.wav")
-            Dim FormSearchStart As New FormSearchStart
+            Dim FormSearchStart As New FormSearch
             FormSearchStart.ShowDialog()
         End If
     End Sub
