@@ -593,7 +593,7 @@ Public Class ClassSystem
                     Next
                     '正解番号
                     AnswerNumber = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/num")
-                    If AnswerNumber < 1 Or AnswerNumber > RNum + 1 Then
+                    If AnswerNumber < 1 Or AnswerNumber > RNum Then
                         MsgBox("nordemex/quiz/ques" + CStr(Order(QuizNumber)) + "/num の値が不正です。", MsgBoxStyle.Critical)
                         Throw New Exception
                     End If

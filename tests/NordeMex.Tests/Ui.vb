@@ -91,7 +91,10 @@ Public Module Ui
         For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If Not Dialog.Visible Then Continue For
             Dim Reply As Object = If(Answers.Count > 0, Answers.Peek(), Nothing)
-            If Dialog.GetType().Name = "MessageBoxForm" Then
+            If TypeOf Reply Is Func(Of Form, Boolean) Then
+                ' A test's own handling of one of the program's dialogs.
+                If CType(Reply, Func(Of Form, Boolean))(Dialog) Then Answers.Dequeue()
+            ElseIf Dialog.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(Field(Dialog, "msgbox_text")))
                 If TypeOf Reply Is DialogResult Then Answers.Dequeue() Else Reply = DialogResult.OK
                 Dialog.DialogResult = CType(Reply, DialogResult)
@@ -119,6 +122,35 @@ Public Module Ui
             End If
         Next
     End Sub
+
+    ''' <summary>Queues a test's own handling of the dialog of type T, run once it is shown.</summary>
+    Public Sub OnDialog(Of T As Form)(ByVal Handle As Action(Of T))
+        Answers.Enqueue(New Func(Of Form, Boolean)(Function(Dialog)
+                                                       If Not TypeOf Dialog Is T Then Return False
+                                                       ' Later, from the dialog's own loop, so that the dialogs it opens are answered too.
+                                                       Dialog.BeginInvoke(Sub() Handle(CType(Dialog, T)))
+                                                       Return True
+                                                   End Function))
+    End Sub
+
+    ''' <summary>Raises a control's event as a click or a selection would, through its protected On... method.</summary>
+    Public Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
+        Dim Kind As Type = Target.GetType()
+        Do Until Kind.GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {Args.GetType()}, Nothing) IsNot Nothing
+            Kind = Kind.BaseType
+        Loop
+        Kind.GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {Args.GetType()}, Nothing).Invoke(Target, New Object() {Args})
+    End Sub
+
+    Public Sub Click(ByVal Button As ToolBarButton)
+        Raise(FMain.ToolBar1, "OnButtonClick", New ToolBarButtonClickEventArgs(Button))
+    End Sub
+
+    ''' <summary>The mark beside answer i: "right" (blue), "wrong" (red), or Nothing.</summary>
+    Public Function Mark(ByVal i As Integer) As String
+        If FMain.TFLbl(i).Image Is Nothing Then Return Nothing
+        Return If(CType(FMain.TFLbl(i).Image, Bitmap).GetPixel(16, 16).B > 128, "right", "wrong")
+    End Function
 
     ''' <summary>Writes a quiz file: the information and setting parts, and the questions' inner XML.</summary>
     Public Function QuizFile(ByVal Name As String, ByVal Setting As String, ByVal ParamArray Questions() As String) As String
