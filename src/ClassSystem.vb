@@ -25,9 +25,9 @@ Public Class ClassSystem
         Dim FirstCount As Integer
         Do
             Count = FirstCount
-            ' Count ends as the position of the last "\" in AMFile, or 0 if there is none. For
+            ' Count ends as the position of the last directory separator ("\" on Windows) in AMFile, or 0. For
             ' "C:\q\test.xml" it is 5, and RightFileName becomes "test.xml".
-            FirstCount = InStr(FirstCount + 1, AMFile, "\")
+            FirstCount = InStr(FirstCount + 1, AMFile, IO.Path.DirectorySeparatorChar)
         Loop While FirstCount <> 0
         RightFileName = Mid$(AMFile, Count + 1, Len(AMFile) - Count)
 

@@ -275,10 +275,10 @@ Public Class FormMain
                 And (Mid(GFile, 4, 1) = "Q" Or Mid(GFile, 4, 1) = "q") Then
                     AMFile = Arg
                     Dim I, J As Integer
-                    J = InStr(J + 1, AMFile, "\")
+                    J = InStr(J + 1, AMFile, IO.Path.DirectorySeparatorChar)
                     Do Until J = 0
                         I = J
-                        J = InStr(J + 1, AMFile, "\")
+                        J = InStr(J + 1, AMFile, IO.Path.DirectorySeparatorChar)
                     Loop
                     RightFileName = Mid(AMFile, I + 1, Len(AMFile) - I)
                     Dim Xml As New ClassXML
