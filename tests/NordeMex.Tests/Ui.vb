@@ -48,6 +48,8 @@ Public Module Ui
                      Catch ex As Exception
                          Failure = ExceptionDispatchInfo.Capture(ex)
                      Finally
+                         ' Hands what the forms did to the display before the thread waits.
+                         Pump(100)
                          Done.Set()
                      End Try
                  End Sub)
