@@ -137,10 +137,8 @@ Public Class FileTests
 
     <Fact>
     Public Sub TheQuizDictionaryGoesToTheHelpViewer()
-        Dim Viewer As String = Path.Combine(Folder, "viewer.sh")
         Dim Seen As String = Path.Combine(Folder, "viewer.txt")
-        File.WriteAllText(Viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Seen & """" & vbLf)
-        Process.Start("chmod", "+x """ & Viewer & """").WaitForExit()
+        Dim Viewer As String = HelpViewer(Seen)
         Ui.Run(Sub()
                    Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Viewer)
                    Try

@@ -118,10 +118,8 @@ Public Class StartTests
 
     <Fact>
     Public Sub HelpHandsTheHelpFileBesideTheProgramToTheViewer()
-        Dim Viewer As String = Path.Combine(Folder, "help.sh")
         Dim Seen As String = Path.Combine(Folder, "help.txt")
-        File.WriteAllText(Viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Seen & """" & vbLf)
-        Process.Start("chmod", "+x """ & Viewer & """").WaitForExit()
+        Dim Viewer As String = HelpViewer(Seen)
         Dim Running As Process = Start("""" & QuizFile("helpstart", "", Question) & """", Viewer)
         Try
             Press("^helpstart - ", "F1")

@@ -154,6 +154,14 @@ Public Module Ui
         Return If(CType(FMain.TFLbl(i).Image, Bitmap).GetPixel(16, 16).B > 128, "right", "wrong")
     End Function
 
+    ''' <summary>A help viewer for MONO_HELP_VIEWER that writes the file it is handed into Seen.</summary>
+    Public Function HelpViewer(ByVal Seen As String) As String
+        Dim Viewer As String = Seen & ".sh"
+        File.WriteAllText(Viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Seen & """" & vbLf)
+        Process.Start("chmod", "+x """ & Viewer & """").WaitForExit()
+        Return Viewer
+    End Function
+
     ''' <summary>Writes a quiz file: the information and setting parts, and the questions' inner XML.</summary>
     Public Function QuizFile(ByVal Name As String, ByVal Setting As String, ByVal ParamArray Questions() As String) As String
         Dim Xml As New Text.StringBuilder("<?xml version=""1.0"" encoding=""utf-8""?><nordemex><information><title>" & Name & "</title><genre>テスト</genre><number>1</number><author>作者</author></information>")
