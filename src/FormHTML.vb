@@ -13,7 +13,7 @@ Public Class FormHTML
     End Sub
 
     ''' <summary>
-    ''' Each click appends to this text. It is cleared only after a successful write.
+    ''' The report that each click builds anew, whatever the click before it did.
     ''' </summary>
     Public HTMLText As String = ""
 
@@ -36,7 +36,7 @@ Public Class FormHTML
 
         'HTML生成
         '----- html/head
-        HTMLText = HTMLText & "<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.01//EN' 'http://www.w3.org/TR/html4/strict.dtd'>" + vbCrLf
+        HTMLText = "<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.01//EN' 'http://www.w3.org/TR/html4/strict.dtd'>" + vbCrLf
         HTMLText = HTMLText & "<html>" + vbCrLf
         HTMLText = HTMLText & "<head>" + vbCrLf
         'タイトル

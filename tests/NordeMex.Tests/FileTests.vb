@@ -82,6 +82,24 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub AnExportAfterAFailedOneWritesOneDocument()
+        Dim Report As String = Path.Combine(Folder, "again.html")
+        Ui.Run(Sub()
+                   OpenQuiz(QuizFile("again", "", Buttons))
+                   OnDialog(Of FormHTML)(Sub(Html)
+                                             Answers.Enqueue(Path.Combine(Folder, "missing", "again.html"))
+                                             Html.BtnStart.PerformClick()
+                                             Answers.Enqueue(Report)
+                                             Html.BtnStart.PerformClick()
+                                             Html.BtnCancel.PerformClick()
+                                         End Sub)
+                   Click(FMain.ToolBarButton7)
+                   Assert.Equal({"HTMLファイルの作成に失敗しました。", "HTMLファイルの作成に成功しました。"}, Messages.ToArray())
+                   Assert.Equal(1, File.ReadAllText(Report).Split({"<html>"}, StringSplitOptions.None).Length - 1)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub QuizInformationAndVersionAreShown()
         Ui.Run(Sub()
                    OpenQuiz(QuizFile("info", "", Buttons, Buttons))
