@@ -468,7 +468,7 @@ Partial Class FormMain
         Me.LabelMark.ForeColor = System.Drawing.Color.Red
         Me.LabelMark.Location = New System.Drawing.Point(16, 32)
         Me.LabelMark.Name = "LabelMark"
-        Me.LabelMark.Size = New System.Drawing.Size(856, 168)
+        Me.LabelMark.Size = New System.Drawing.Size(856, 174)
         Me.LabelMark.TabIndex = 14
         Me.LabelMark.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.LabelMark.Visible = False

@@ -182,7 +182,7 @@ Public Class FormMain
                 .Top = 40 * (ByteArray(I) + 1)
                 .Left = 56
                 .Width = 820
-                .Height = 32
+                .Height = 36
                 ' TabIndex holds the choice's original 1-based number, whatever row the shuffle
                 ' put it in. MixButtons_Click compares it with AnswerNumber.
                 .TabIndex = I + 1
