@@ -17,8 +17,8 @@ Public Class FormMain
     End Sub
 
 
-    Public TBox(7) As TextBox
-    Public CBox(7) As ComboBox
+    Public TBox(11) As TextBox
+    Public CBox(11) As ComboBox
     Public Btn(3) As Button
     Public TFLbl(11) As Label, ListLbl(11) As Label
     Public ModeText As Boolean
@@ -600,28 +600,35 @@ Public Class FormMain
                         ' once. For example, with a pool of "A","B", two boxes both holding "A"
                         ' score 1, not 2.
                         For num1 = 0 To Len(QuizUnit) - 1
-                            num7 = CBox(byte1(num1) - 1).Text
                             For num2 = 0 To Len(QuizUnit) - 1
                                 If CBox(byte1(num1) - 1).Text = str3(num2) And Not CBox(byte1(num1) - 1).Text = "" Then
                                     Call Check(CByte(byte1(num1) - 1), True) : num3 += 1 : str3(num2) = "" : GoTo JumpHere
                                 End If
                             Next
                             Call Check(CByte(byte1(num1) - 1), False) : CBox(byte1(num1) - 1).ForeColor = Color.Red
-                            ' Arrays are reference types, so TmpAnswer and str3 are the same
-                            ' array. The pool entry blanked below stays blanked after the
-                            ' assignment at 567, so the next wrong box is shown a different
-                            ' remaining answer.
-                            Dim TmpAnswer() As String = str3
-                            For num2 = 0 To Len(QuizUnit) - 1
-                                If Not str3(num2) = "" Then
-                                    CBox(byte1(num1) - 1).Text = str3(num2) : str3(num2) = "" : Exit For
-                                End If
-                            Next
-                            str3 = TmpAnswer
+JumpHere:               Next
+                        ' Only when every box has taken its own answer from the pool are the wrong
+                        ' (red) boxes given what is left, so a right box later in the unit never
+                        ' finds its answer already handed to a wrong one.
+                        For num1 = 0 To Len(QuizUnit) - 1
+                            num7 = CBox(byte1(num1) - 1).Text
+                            If CBox(byte1(num1) - 1).ForeColor = Color.Red Then
+                                ' Arrays are reference types, so TmpAnswer and str3 are the same
+                                ' array. The pool entry blanked below stays blanked after the
+                                ' assignment back to str3, so the next wrong box is shown a
+                                ' different remaining answer.
+                                Dim TmpAnswer() As String = str3
+                                For num2 = 0 To Len(QuizUnit) - 1
+                                    If Not str3(num2) = "" Then
+                                        CBox(byte1(num1) - 1).Text = str3(num2) : str3(num2) = "" : Exit For
+                                    End If
+                                Next
+                                str3 = TmpAnswer
+                            End If
 ' TabIndex is set only after the correct answer has been put into the box. From then on it is
 ' nonzero, and MixCombo_TextChanged turns any later pick back into an answer. While it is still 0,
 ' the scoring code can change the box's text itself without that handler undoing it.
-JumpHere:                   CBox(byte1(num1) - 1).TabIndex = byte1(num1) + 1
+                            CBox(byte1(num1) - 1).TabIndex = byte1(num1)
                             num6 = "<あなたの答え>" & ControlChars.Cr & "｢" & num7 & "｣"
                             num6 = num6 & ControlChars.Cr & ControlChars.Cr & "順不同の問題です。"
                             ToolTip1.SetToolTip(CBox(byte1(num1) - 1), num6)

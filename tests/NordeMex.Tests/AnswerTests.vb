@@ -1,7 +1,7 @@
 Public Class AnswerTests
 
     Private Const List As String = "<t>C</t><q>@%1; と @%2;</q><a1><num>2</num><i1>赤</i1><i2>青</i2><i3>緑</i3><mode>standard</mode></a1><a2><num>1</num><i1>犬</i1><i2>猫</i2></a2>"
-    Private Const UnitList As String = "<t>C</t><q>順不同 @%1; @%2;</q><a1><num>1</num><i1>A</i1><i2>B</i2></a1><a2><num>2</num><i1>A</i1><i2>B</i2></a2><unit>12</unit>"
+    Private Const UnitList As String = "<t>C</t><q>順不同 @%1; @%2;</q><a1><num>1</num><i1>A</i1><i2>B</i2><i3>C</i3><mode>standard</mode></a1><a2><num>2</num><i1>A</i1><i2>B</i2><i3>C</i3><mode>standard</mode></a2><unit>12</unit>"
     Private Const Buttons As String = "<t>B</t><q>2 + 2 =</q><i1>3</i1><i2>4</i2><i3>5</i3><num>2</num><mode>standard</mode>"
 
     <Fact>
@@ -70,13 +70,16 @@ Public Class AnswerTests
     <Fact>
     Public Sub UnitListsTakeAnyOrderAndCountEachAnswerOnce()
         Ui.Run(Sub()
-                   OpenQuiz(QuizFile("unit", "<mode>standard</mode>", UnitList, UnitList))
+                   OpenQuiz(QuizFile("unit", "<mode>standard</mode>", UnitList, UnitList, UnitList))
                    Assert.True(UnitMode)
                    FMain.CBox(0).SelectedItem = "B"
                    FMain.CBox(1).SelectedItem = "A"
                    FMain.MenuCheck.PerformClick()
                    Assert.Equal({"right", "right"}, {Mark(0), Mark(1)})
                    Assert.Equal("100 点", FMain.LabelMark.Text)
+                   ' After scoring, another pick in the last box goes back to that box's own answer.
+                   FMain.CBox(1).SelectedItem = "C"
+                   Assert.Equal("B", FMain.CBox(1).Text)
 
                    FMain.MenuNextQ.PerformClick()
                    FMain.CBox(0).SelectedItem = "A"
@@ -86,6 +89,15 @@ Public Class AnswerTests
                    Assert.Equal("B", FMain.CBox(1).Text)
                    Assert.Equal("50 点", FMain.LabelMark.Text)
                    Assert.EndsWith("順不同の問題です。", FMain.ToolTip1.GetToolTip(FMain.CBox(1)))
+
+                   ' A wrong first box is given the answer that no right box holds.
+                   FMain.MenuNextQ.PerformClick()
+                   FMain.CBox(0).SelectedItem = "C"
+                   FMain.CBox(1).SelectedItem = "A"
+                   FMain.MenuCheck.PerformClick()
+                   Assert.Equal({"wrong", "right"}, {Mark(0), Mark(1)})
+                   Assert.Equal({"B", "A"}, {FMain.CBox(0).Text, FMain.CBox(1).Text})
+                   Assert.Equal("<あなたの答え>" & vbCr & "｢C｣" & vbCr & vbCr & "順不同の問題です。", FMain.ToolTip1.GetToolTip(FMain.CBox(0)))
                End Sub)
     End Sub
 
