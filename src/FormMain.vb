@@ -414,8 +414,8 @@ Public Class FormMain
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
         If e.Button Is ToolBarButton1 Then        'あさもぎファイルを開く
             Call SoundStart("Click.wav")
-            ' DataSaveSetting returns True only when the user cancels the save dialog, so the file
-            ' is then not opened.
+            ' DataSaveSetting returns True when the user cancels the save dialog or the save fails,
+            ' so the file is then not opened.
             If ChangeData = True Then
                 Dim ret As DialogResult = MsgBox("変更された挑戦データを保存しますか。", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
                 If ret = DialogResult.Cancel Then
@@ -1061,16 +1061,15 @@ JumpPoint:              TBox(num1).BackColor = Color.White : TBox(num1).ReadOnly
     Private Function DataSaveSetting() As Boolean
         If QuizAmount > 0 Then
             If Not FilePath = "" Then
-                Call DataSave(FilePath)
+                Return DataSave(FilePath)
             Else
                 Dim rslt As DialogResult
                 rslt = SaveDataFile.ShowDialog
-                ' Returns True only when the save dialog is cancelled; callers then stop what they
-                ' were doing. Every other path, including "no data", returns False and lets the
-                ' caller go on.
+                ' Returns True when the save dialog is cancelled or the save fails; callers then
+                ' stop what they were doing. Every other path, including "no data", returns False
+                ' and lets the caller go on.
                 If rslt = DialogResult.Cancel Then Return True
-                Call DataSave(SaveDataFile.FileName)
-                Return False
+                Return DataSave(SaveDataFile.FileName)
             End If
         Else
             MsgBox("記録するデータがありません。", MsgBoxStyle.Critical)
@@ -1108,6 +1107,8 @@ JumpPoint:              TBox(num1).BackColor = Color.White : TBox(num1).ReadOnly
             FileClose(num1)
         Catch ex As Exception
             MsgBox("予期せぬエラーにより、ファイルの保存に失敗しました。" & ControlChars.CrLf & ControlChars.CrLf & ex.Message, MsgBoxStyle.Critical)
+            ' True tells DataSaveSetting's callers that the data were not saved.
+            Return True
         End Try
     End Function
 

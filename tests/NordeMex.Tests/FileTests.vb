@@ -39,6 +39,19 @@ Public Class FileTests
                    FMain.Btn(1).PerformClick()
                    FMain.MenuDataSave.PerformClick()
                    Assert.EndsWith(",1,1,1,1,", File.ReadAllText(Data).Replace(vbCrLf, "").Replace(vbLf, ""))
+
+                   ' "Save changes?" Yes with a save that fails: neither the other data is opened nor the program ended.
+                   FMain.MenuBeforeQ.PerformClick()
+                   FMain.Btn(0).PerformClick()
+                   FilePath = Path.Combine(Folder, "gone", "data.amcd")
+                   Answers.Enqueue(DialogResult.Yes) : Answers.Enqueue(Data)
+                   FMain.MenuDataOpen.PerformClick()
+                   Assert.StartsWith("予期せぬエラーにより、ファイルの保存に失敗しました。", Messages.Last())
+                   Assert.Equal(2S, PlayNumber)
+                   Answers.Clear() : Answers.Enqueue(DialogResult.Yes)
+                   FMain.MenuEnd.PerformClick()
+                   Assert.True(FMain.Visible)
+                   ChangeData = False
                End Sub)
     End Sub
 
