@@ -397,6 +397,7 @@ Public Class FormMain
                         ' Returns at once after a progress file has been loaded.
                         Exit Sub
                     Catch ex As Exception
+                        FileClose(FreeNum)
                         MsgBox("予期せぬエラーにより、ファイルの実行に失敗しました。" & ControlChars.CrLf & ControlChars.CrLf & ex.Message, MsgBoxStyle.Critical)
                     End Try
                 End If
@@ -1054,6 +1055,7 @@ JumpPoint:              TBox(num1).BackColor = Color.White : TBox(num1).ReadOnly
                 Me.Text = RightFileName & " - あさもぎ"
             End If
         Catch ex As Exception
+            FileClose(FreeNum)
             MsgBox("予期せぬエラーにより、ファイルの実行に失敗しました。" & ControlChars.CrLf & ControlChars.CrLf & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
