@@ -175,7 +175,9 @@ Public Class FormGraph
                     ' A question with no count gets a diagonal line instead of a bar.
                     Dim p As New Pen(Color.Black, 3)
                     g.DrawLine(p, 0, 0, 40, 210)
+                    p.Dispose()
                 End If
+                g.Dispose()
             Next
         Else
             'クイズ数が10以下
@@ -190,7 +192,9 @@ Public Class FormGraph
                 Else
                     Dim p As New Pen(Color.Black, 3)
                     g.DrawLine(p, 0, 0, 40, 210)
+                    p.Dispose()
                 End If
+                g.Dispose()
             Next
         End If
 
@@ -215,7 +219,9 @@ Public Class FormGraph
                         .DrawLine(Pens.Black, 0, 25 * i, 20, 25 * i)
                     End If
                 Next i
+                .Dispose()
             End With
+            GradientBrush.Dispose()
         End If
     End Sub
 
