@@ -150,13 +150,13 @@ Public Class ClassSystem
             Select Case Setting_Mode
                 Case 0
                     If QuizAmount >= 4 Then
-                        '後ろから順に、1～Counter-1番目の問題と交換する
-                        For Counter = (QuizAmount - 1) To 2 Step -1
+                        '後ろから順に、0～Counter番目の問題と交換する
+                        For Counter = (QuizAmount - 1) To 1 Step -1
                             Dim x1 As Int16
-                            ' Rnd is in [0,1), so x1 runs from 1 to Counter-1. Position 0 is left
-                            ' alone here, and each position is always swapped with another one.
-                            ' Counter 6 gives x1 from 1 to 5.
-                            x1 = Int(((Counter - 1) * Rnd()) + 1)
+                            ' Rnd is in [0,1), so x1 runs from 0 to Counter: every position,
+                            ' position 0 too, may stay or take any earlier question, which gives
+                            ' every order the same chance. Counter 6 gives x1 from 0 to 6.
+                            x1 = Int((Counter + 1) * Rnd())
                             Dim temp As Int16
                             temp = Order(Counter)
                             Order(Counter) = Order(x1)
@@ -193,8 +193,8 @@ Public Class ClassSystem
                         Dim temp As Int16
                         Dim x1 As Int16
                         ' Picks a position from 1 to QuizAmount-1 (for 5 questions, 1 to 4) and
-                        ' swaps it with position 0. So in random mode with more than one question,
-                        ' question 1 is never asked first.
+                        ' swaps it with position 0. After an order in which each is as likely as
+                        ' any other, the swap keeps it so.
                         x1 = Int(Rnd() * (QuizAmount - 1)) + 1
                         temp = Order(x1)
                         Order(x1) = Order(0)

@@ -17,11 +17,10 @@ Public Class QuizTests
     End Sub
 
     <Fact>
-    Public Sub WithoutStandardModeTheOrderIsShuffledAndQuestionOneIsNotFirst()
+    Public Sub WithoutStandardModeTheOrderIsShuffled()
         Ui.Run(Sub()
                    OpenQuiz(QuizFile("random", "", Written, Written, Written, Written, Written))
                    Assert.Equal(New Short() {1, 2, 3, 4, 5}, Order.OrderBy(Function(n) n).ToArray())
-                   Assert.NotEqual(1S, Order(0))
                    Assert.Equal("第1問    (参照番号:" & Order(0) & ")", FMain.LabelNum.Text)
                End Sub)
     End Sub
