@@ -368,7 +368,7 @@ Public Class ClassSystem
                             End If
                         End Try
                         '参照番号の不整合
-                        If Counter2 - 1 < CByte(CField(Counter, 0)) Or CByte(CField(Counter, 0)) <= 0 Then
+                        If Counter2 - 1 < Val(CField(Counter, 0)) Or Val(CField(Counter, 0)) <= 0 Then
                             FMain.Timer1.Enabled = False
                             FMain.TimeBar.Value = 0
                             FMain.TimeBar.Visible = False
