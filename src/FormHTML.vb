@@ -198,10 +198,10 @@ Public Class FormHTML
         'HTMLファイル書き込み
         Try
             'ファイル書き込み
-            Dim writer As New System.IO.StreamWriter(SaveFileDialog1.FileName)
-            writer.Write(HTMLText)
-            writer.Close()
-            writer = Nothing
+            Using writer As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+                writer.Write(HTMLText)
+                writer.Close()
+            End Using
             HTMLText = Nothing
             MsgBox("HTMLファイルの作成に成功しました。", MsgBoxStyle.OKOnly Or MsgBoxStyle.Information)
         Catch

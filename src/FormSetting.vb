@@ -61,6 +61,7 @@ Partial Public Class FormSetting
         For i = 0 To 7
             AnswerMark(i) = Mark(i)
         Next
+        regKey.Close()
         regKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\QFont")
         If QFont.Bold = flag Then
             regKey.SetValue("Bold", "TRUE")
@@ -76,6 +77,7 @@ Partial Public Class FormSetting
         ' CStr follows the current culture, so a fractional size such as 10.5 may be written with
         ' a comma.
         regKey.SetValue("Size", CStr(QFont.SizeInPoints))
+        regKey.Close()
         regKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\SFont")
         If SFont.Bold = flag Then
             regKey.SetValue("Bold", "TRUE")
@@ -92,11 +94,13 @@ Partial Public Class FormSetting
         TimeOut = TimeOutCheck.Checked
         ' Stored in tenths so the one-decimal value stays an integer, for example 2.5 becomes 25.
         Time10 = CInt(10 * TimeOutNum.Value)
+        regKey.Close()
         regKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System")
         ' CStr of a Boolean writes "True" or "False", not the upper-case "TRUE"/"FALSE" used for
         ' Sound and the fonts.
         regKey.SetValue("TimeOut", CStr(TimeOut))
         regKey.SetValue("Time10", CStr(Time10))
+        regKey.Close()
         Close()
     End Sub
 

@@ -112,6 +112,7 @@ Partial Public Class FormStart
 
         TimeOut = regkey.GetValue("TimeOut", "False")
         Time10 = regkey.GetValue("Time10", "10")
+        regkey.Close()
 
     End Function 'レジストリからの環境設定ロード
 
@@ -154,6 +155,7 @@ Partial Public Class FormStart
             QuestionFont = New Font(QuestionFont, QuestionFont.Style Or FontStyle.Italic)
         End If
 
+        RegKey.Close()
         RegKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\SFont")
         ' Unlike the question font, this font defaults to not bold.
         bBold = RegKey.GetValue("Bold", "FALSE")
@@ -167,6 +169,7 @@ Partial Public Class FormStart
         If bItalic Then
             LongSentenceFont = New Font(LongSentenceFont, LongSentenceFont.Style Or FontStyle.Italic)
         End If
+        RegKey.Close()
 
             ' The timer starts last, so its 2000 ms interval counts from when the settings and
             ' fonts are ready.

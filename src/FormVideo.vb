@@ -38,6 +38,7 @@ Public Class FormVideo
     Private Sub FormVideo_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Try
             ourVideo.Stop()
+            ourVideo.Dispose()
         Catch
         End Try
 
