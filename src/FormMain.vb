@@ -253,9 +253,11 @@ Public Class FormMain
         ' CreateSubKey opens the key, creating it if it is missing.
         MainWidth = CInt(refMain.GetValue("Width", 900))
         MainHeight = CInt(refMain.GetValue("Height", 710))
+        refMain.Close()
         refMain = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\Location")
         Me.Top = CInt(refMain.GetValue("Top", 0))
         Me.Left = CInt(refMain.GetValue("Left", 0))
+        refMain.Close()
         Me.Width = MainWidth
         Me.Height = MainHeight
         RichTextBox1.Font = QuestionFont
@@ -520,9 +522,11 @@ Public Class FormMain
         Dim RefMain As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\Size")
         RefMain.SetValue("Width", Me.Width)
         RefMain.SetValue("Height", Me.Height)
+        RefMain.Close()
         RefMain = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\Location")
         RefMain.SetValue("Top", Me.Top)
         RefMain.SetValue("Left", Me.Left)
+        RefMain.Close()
         End
     End Sub
 
