@@ -16,11 +16,9 @@ Public Class ClassXML
     End Function
 
     Function XMLControl(ByVal URL As String) As String
-        Dim nowLoading As Boolean = True
-
-        ' The parsed document is reused while Path2 matches the current file, so each file is read
+        ' The parsed document is reused while LoadedPath matches the current file, so each file is read
         ' and parsed only once.
-        If ModulePassword.Path2 <> Module1.AMFile Then
+        If ModulePassword.LoadedPath <> Module1.AMFile Then
             Try
                 ' Plain XML is tried first, and any failure to read or parse it is treated as an
                 ' encrypted file, so the password dialog opens.
@@ -31,11 +29,11 @@ Public Class ClassXML
                 If PassFormOK = True Then
                     Try
                         ModulePassword.Doc.LoadXml(DecryptFile(Module1.AMFile, FilePassword))
-                        ModulePassword.Path2 = Module1.AMFile
+                        ModulePassword.LoadedPath = Module1.AMFile
                         MsgBox("正しいパスワードが入力されました。", MsgBoxStyle.Information)
                     Catch
                         MsgBox("このパスワードでファイルを開くことができません。", MsgBoxStyle.Exclamation)
-                        ' Rethrows to the caller, which skips the Path2 update, so the next call
+                        ' Rethrows to the caller, which skips the LoadedPath update, so the next call
                         ' tries the file again.
                         Error Err.Number
                     End Try
@@ -46,7 +44,7 @@ Public Class ClassXML
                     Module1.RightFileName = ""
                 End If
             End Try
-            ModulePassword.Path2 = Module1.AMFile
+            ModulePassword.LoadedPath = Module1.AMFile
         End If
         'NavigatorとIterator
 
@@ -55,7 +53,7 @@ Public Class ClassXML
         Iterator = Nav.Select("nordemex/" + URL)
 
         ' Only the first matching node is returned, and no match gives an empty string.
-        If Iterator.MoveNext = nowLoading Then
+        If Iterator.MoveNext Then
             Return Iterator.Current.Value
         Else
             Return ""

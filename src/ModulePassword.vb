@@ -5,11 +5,11 @@ Imports System.Security.Cryptography
 
 Module ModulePassword
 
-    '選択したファイル名(統計優先)
+    'パスワード画面で入力されたパスワード
     Public FilePassword As String
 
-    '元ファイル名
-    Public Path2 As String
+    'Docに読み込み済みのファイル名
+    Public LoadedPath As String
 
     ' ボタンが押された
     Public PassFormOK As Boolean
