@@ -349,37 +349,37 @@ Public Class FormMain
                     Dim DataPath As String = Arg
                     Dim FreeNum As Integer = FreeFile()
                     Try
-                        Dim num1, num2, num3, num5(), int1 As Short, num4(,) As Byte, str1 As String
+                        Dim I, J, SavedPlayNumber, SavedOrder(), SavedAmount As Short, SavedAnswers(,) As Byte, QuizPath As String
                         FileOpen(FreeNum, DataPath, OpenMode.Input, OpenAccess.Read, OpenShare.LockReadWrite)
-                        Input(FreeNum, str1)
-                        If Dir(str1) = "" Then
+                        Input(FreeNum, QuizPath)
+                        If Dir(QuizPath) = "" Then
                             MsgBox("実行するクイズファイルが見つかりません。", MsgBoxStyle.Critical)
                             FileClose(FreeNum)
                             Exit Sub
                         End If
-                        Input(FreeNum, int1)
-                        ReDim num5(int1 - 1)
-                        For num1 = 0 To int1 - 1
-                            Input(FreeNum, num5(num1))
+                        Input(FreeNum, SavedAmount)
+                        ReDim SavedOrder(SavedAmount - 1)
+                        For I = 0 To SavedAmount - 1
+                            Input(FreeNum, SavedOrder(I))
                         Next
-                        Input(FreeNum, num3)
-                        ReDim num4(int1 - 1, 1)
-                        For num1 = 0 To int1 - 1
-                            For num2 = 0 To 1
-                                Input(FreeNum, num4(num1, num2))
+                        Input(FreeNum, SavedPlayNumber)
+                        ReDim SavedAnswers(SavedAmount - 1, 1)
+                        For I = 0 To SavedAmount - 1
+                            For J = 0 To 1
+                                Input(FreeNum, SavedAnswers(I, J))
                             Next
                         Next
                         FileClose(FreeNum)
-                        PlayNumber = num3
-                        AMFile = str1
+                        PlayNumber = SavedPlayNumber
+                        AMFile = QuizPath
                         Dim ClassSystem As New ClassSystem
                         ClassSystem.NewQuizSetting()
                         ' A progress file is refused when the quiz it names now has a different
                         ' number of questions, since Order and UserAnswer are sized by that count.
-                        If QuizAmount = int1 Then
+                        If QuizAmount = SavedAmount Then
                             Call ClearControl()
                             ReDim UserAnswer(QuizAmount - 1, 1)
-                            Order = num5 : UserAnswer = num4
+                            Order = SavedOrder : UserAnswer = SavedAnswers
                             ClassSystem.QuizSetting(CShort(PlayNumber - 1))
                             ToolBar1.Buttons(6).Enabled = True
                             ToolBar1.Buttons(7).Enabled = True
@@ -1010,38 +1010,38 @@ JumpPoint:              TBox(num1).BackColor = Color.White : TBox(num1).ReadOnly
     Private Function DataOpen(ByVal path As String)
         Dim FreeNum As Integer = FreeFile()
         Try
-            Dim num1, num2, num3, num5(), int1 As Short, num4(,) As Byte, str1 As String
+            Dim I, J, SavedPlayNumber, SavedOrder(), SavedAmount As Short, SavedAnswers(,) As Byte, QuizPath As String
             FileOpen(FreeNum, path, OpenMode.Input, OpenAccess.Read, OpenShare.LockReadWrite)
-            Input(FreeNum, str1)
-            If Dir(str1) = "" Then
+            Input(FreeNum, QuizPath)
+            If Dir(QuizPath) = "" Then
                 MsgBox("実行するクイズファイルが見つかりません。", MsgBoxStyle.Critical)
                 FileClose(FreeNum)
                 Exit Function
             End If
-            Input(FreeNum, int1)
-            ReDim num5(int1 - 1)
-            For num1 = 0 To int1 - 1
-                Input(FreeNum, num5(num1))
+            Input(FreeNum, SavedAmount)
+            ReDim SavedOrder(SavedAmount - 1)
+            For I = 0 To SavedAmount - 1
+                Input(FreeNum, SavedOrder(I))
             Next
-            Input(FreeNum, num3)
-            ReDim num4(int1 - 1, 1)
-            For num1 = 0 To int1 - 1
-                For num2 = 0 To 1
-                    Input(FreeNum, num4(num1, num2))
+            Input(FreeNum, SavedPlayNumber)
+            ReDim SavedAnswers(SavedAmount - 1, 1)
+            For I = 0 To SavedAmount - 1
+                For J = 0 To 1
+                    Input(FreeNum, SavedAnswers(I, J))
                 Next
             Next
             FileClose(FreeNum)
             ' PlayNumber is 1-based; QuizSetting takes the 0-based index.
-            PlayNumber = num3
-            AMFile = str1
+            PlayNumber = SavedPlayNumber
+            AMFile = QuizPath
             Dim ClassSystem As New ClassSystem
             ClassSystem.NewQuizSetting()
             ' QuizAmount is the count of the quiz just set up from AMFile. A mismatch with the
             ' saved count means the quiz has changed since the progress was saved.
-            If QuizAmount = int1 Then
+            If QuizAmount = SavedAmount Then
                 Call ClearControl()
                 ReDim UserAnswer(QuizAmount - 1, 1)
-                Order = num5 : UserAnswer = num4
+                Order = SavedOrder : UserAnswer = SavedAnswers
                 ClassSystem.QuizSetting(CShort(PlayNumber - 1))
                 ToolBar1.Buttons(6).Enabled = True
                 ToolBar1.Buttons(7).Enabled = True
@@ -1084,33 +1084,33 @@ JumpPoint:              TBox(num1).BackColor = Color.White : TBox(num1).ReadOnly
 
     Private Function DataSave(ByVal path As String)
         Try
-            Dim num1 As Integer = FreeFile()
-            FileOpen(num1, path, OpenMode.Output, OpenAccess.Write, OpenShare.LockReadWrite)
-            If LOF(num1) <> 0 Then
-                FileClose(num1) : Kill(path) : num1 = FreeFile()
-                FileOpen(num1, path, OpenMode.Output, OpenAccess.Write, OpenShare.LockReadWrite)
+            Dim FreeNum As Integer = FreeFile()
+            FileOpen(FreeNum, path, OpenMode.Output, OpenAccess.Write, OpenShare.LockReadWrite)
+            If LOF(FreeNum) <> 0 Then
+                FileClose(FreeNum) : Kill(path) : FreeNum = FreeFile()
+                FileOpen(FreeNum, path, OpenMode.Output, OpenAccess.Write, OpenShare.LockReadWrite)
             End If
             ' The progress file holds, in order: the quiz path, the question count N, N order
             ' entries, the current question number, then N×2 answer values. DataOpen and
             ' FormMain_Load read exactly this sequence, so all three must change together.
-            Write(num1, AMFile)
-            Write(num1, QuizAmount)
-            Dim num2 As Short
-            For Each num2 In Order
-                Write(num1, num2)
+            Write(FreeNum, AMFile)
+            Write(FreeNum, QuizAmount)
+            Dim Value As Short
+            For Each Value In Order
+                Write(FreeNum, Value)
             Next
-            Write(num1, PlayNumber)
+            Write(FreeNum, PlayNumber)
             ' For Each walks the two-dimensional array row by row: (0,0), (0,1), (1,0) and so on.
             ' This is the order DataOpen reads it back in. Each row holds the correct count and
             ' then the item count for one question.
-            For Each num2 In UserAnswer
-                Write(num1, num2)
+            For Each Value In UserAnswer
+                Write(FreeNum, Value)
             Next
             FilePath = path
             ChangeData = False
             ' FilePath and ChangeData are updated only after every value has been written, so a
             ' failed save leaves the file marked as unsaved.
-            FileClose(num1)
+            FileClose(FreeNum)
         Catch ex As Exception
             MsgBox("予期せぬエラーにより、ファイルの保存に失敗しました。" & ControlChars.CrLf & ControlChars.CrLf & ex.Message, MsgBoxStyle.Critical)
             ' True tells DataSaveSetting's callers that the data were not saved.
