@@ -555,145 +555,141 @@ Public Class FormMain
 
     Private Sub YesOrNoCheck()
         ChangeData = True
-        Dim num1, num2, num3, num5 As Byte, num4, num6, num7 As String, byte1() As Byte, str3() As String, byte2 As Byte, bool1 As Boolean
-        num3 = 0 : num5 = 0
+        Dim I, J, RightCount, ItemCount As Byte, UserText, TipText As String, UnitBoxes() As Byte, UnitAnswers() As String, UnitBox As Byte, InUnit As Boolean
+        RightCount = 0 : ItemCount = 0
         Select Case Type
             Case 0    'リストだとき
-                num5 = ComboBox_Num
+                ItemCount = ComboBox_Num
                 Try
                     If UnitMode = False Then  '単元指定なし
-                        For num1 = 0 To ComboBox_Num - 1
-                            num4 = CBox(num1).Text
-                            If CBox(num1).Text = TBAnswers(num1, 0) Then
-                                Call Check(num1, True) : num3 += 1
+                        For I = 0 To ComboBox_Num - 1
+                            UserText = CBox(I).Text
+                            If CBox(I).Text = TBAnswers(I, 0) Then
+                                Call Check(I, True) : RightCount += 1
                             Else
                                 ' Setting Text on a drop-down list selects the matching item and
                                 ' raises SelectedIndexChanged. TabIndex is still 0 at this point,
                                 ' so the lock handler leaves the change alone.
-                                Call Check(num1, False) : CBox(num1).ForeColor = Color.Red : CBox(num1).Text = TBAnswers(num1, 0)
+                                Call Check(I, False) : CBox(I).ForeColor = Color.Red : CBox(I).Text = TBAnswers(I, 0)
                             End If
-                            CBox(num1).TabIndex = num1 + 1
-                            num6 = "<あなたの答え>" & ControlChars.Cr & "｢" & num4 & "｣"
-                            ToolTip1.SetToolTip(CBox(num1), num6)
+                            CBox(I).TabIndex = I + 1
+                            TipText = "<あなたの答え>" & ControlChars.Cr & "｢" & UserText & "｣"
+                            ToolTip1.SetToolTip(CBox(I), TipText)
                         Next
                     Else  '単元指定あり
-                        ReDim str3(Len(QuizUnit) - 1), byte1(Len(QuizUnit) - 1)
-                        For num1 = 0 To Len(QuizUnit) - 1
-                            str3(num1) = TBAnswers(CInt(Val(Unit(num1))) - 1, 0)
-                            byte1(num1) = CByte(Val(Unit(num1)))
+                        ReDim UnitAnswers(Len(QuizUnit) - 1), UnitBoxes(Len(QuizUnit) - 1)
+                        For I = 0 To Len(QuizUnit) - 1
+                            UnitAnswers(I) = TBAnswers(CInt(Val(Unit(I))) - 1, 0)
+                            UnitBoxes(I) = CByte(Val(Unit(I)))
                         Next
-                        For num1 = 0 To ComboBox_Num - 1
-                            bool1 = False
-                            For Each byte2 In byte1
-                                If num1 + 1 = byte2 Then bool1 = True : Exit For
+                        For I = 0 To ComboBox_Num - 1
+                            InUnit = False
+                            For Each UnitBox In UnitBoxes
+                                If I + 1 = UnitBox Then InUnit = True : Exit For
                             Next
-                            If bool1 = False Then
-                                num4 = CBox(num1).Text
-                                If CBox(num1).Text = TBAnswers(num1, 0) Then
-                                    Call Check(num1, True) : num3 += 1
+                            If InUnit = False Then
+                                UserText = CBox(I).Text
+                                If CBox(I).Text = TBAnswers(I, 0) Then
+                                    Call Check(I, True) : RightCount += 1
                                 Else
-                                    Call Check(num1, False) : CBox(num1).ForeColor = Color.Red : CBox(num1).Text = TBAnswers(num1, 0)
+                                    Call Check(I, False) : CBox(I).ForeColor = Color.Red : CBox(I).Text = TBAnswers(I, 0)
                                 End If
-                                CBox(num1).TabIndex = num1 + 1
-                                num6 = "<あなたの答え>" & ControlChars.Cr & "｢" & num4 & "｣"
-                                ToolTip1.SetToolTip(CBox(num1), num6)
+                                CBox(I).TabIndex = I + 1
+                                TipText = "<あなたの答え>" & ControlChars.Cr & "｢" & UserText & "｣"
+                                ToolTip1.SetToolTip(CBox(I), TipText)
                             End If
                         Next
                         ' Positions listed in the unit (1-based, one per character of QuizUnit)
                         ' accept their answers in any order. Each typed answer is matched against
-                        ' the pool in str3, and a matched pool entry is blanked so it counts only
-                        ' once. For example, with a pool of "A","B", two boxes both holding "A"
+                        ' the pool in UnitAnswers, and a matched pool entry is blanked so it counts
+                        ' only once. For example, with a pool of "A","B", two boxes both holding "A"
                         ' score 1, not 2.
-                        For num1 = 0 To Len(QuizUnit) - 1
-                            For num2 = 0 To Len(QuizUnit) - 1
-                                If CBox(byte1(num1) - 1).Text = str3(num2) And Not CBox(byte1(num1) - 1).Text = "" Then
-                                    Call Check(CByte(byte1(num1) - 1), True) : num3 += 1 : str3(num2) = "" : GoTo JumpHere
+                        For I = 0 To Len(QuizUnit) - 1
+                            For J = 0 To Len(QuizUnit) - 1
+                                If CBox(UnitBoxes(I) - 1).Text = UnitAnswers(J) And Not CBox(UnitBoxes(I) - 1).Text = "" Then
+                                    Call Check(CByte(UnitBoxes(I) - 1), True) : RightCount += 1 : UnitAnswers(J) = "" : GoTo JumpHere
                                 End If
                             Next
-                            Call Check(CByte(byte1(num1) - 1), False) : CBox(byte1(num1) - 1).ForeColor = Color.Red
+                            Call Check(CByte(UnitBoxes(I) - 1), False) : CBox(UnitBoxes(I) - 1).ForeColor = Color.Red
 JumpHere:               Next
                         ' Only when every box has taken its own answer from the pool are the wrong
                         ' (red) boxes given what is left, so a right box later in the unit never
                         ' finds its answer already handed to a wrong one.
-                        For num1 = 0 To Len(QuizUnit) - 1
-                            num7 = CBox(byte1(num1) - 1).Text
-                            If CBox(byte1(num1) - 1).ForeColor = Color.Red Then
-                                ' Arrays are reference types, so TmpAnswer and str3 are the same
-                                ' array. The pool entry blanked below stays blanked after the
-                                ' assignment back to str3, so the next wrong box is shown a
-                                ' different remaining answer.
-                                Dim TmpAnswer() As String = str3
-                                For num2 = 0 To Len(QuizUnit) - 1
-                                    If Not str3(num2) = "" Then
-                                        CBox(byte1(num1) - 1).Text = str3(num2) : str3(num2) = "" : Exit For
+                        For I = 0 To Len(QuizUnit) - 1
+                            UserText = CBox(UnitBoxes(I) - 1).Text
+                            If CBox(UnitBoxes(I) - 1).ForeColor = Color.Red Then
+                                ' The pool entry handed over is blanked, so the next wrong box is
+                                ' shown a different remaining answer.
+                                For J = 0 To Len(QuizUnit) - 1
+                                    If Not UnitAnswers(J) = "" Then
+                                        CBox(UnitBoxes(I) - 1).Text = UnitAnswers(J) : UnitAnswers(J) = "" : Exit For
                                     End If
                                 Next
-                                str3 = TmpAnswer
                             End If
 ' TabIndex is set only after the correct answer has been put into the box. From then on it is
 ' nonzero, and MixCombo_TextChanged turns any later pick back into an answer. While it is still 0,
 ' the scoring code can change the box's text itself without that handler undoing it.
-                            CBox(byte1(num1) - 1).TabIndex = byte1(num1)
-                            num6 = "<あなたの答え>" & ControlChars.Cr & "｢" & num7 & "｣"
-                            num6 = num6 & ControlChars.Cr & ControlChars.Cr & "順不同の問題です。"
-                            ToolTip1.SetToolTip(CBox(byte1(num1) - 1), num6)
+                            CBox(UnitBoxes(I) - 1).TabIndex = UnitBoxes(I)
+                            TipText = "<あなたの答え>" & ControlChars.Cr & "｢" & UserText & "｣"
+                            TipText = TipText & ControlChars.Cr & ControlChars.Cr & "順不同の問題です。"
+                            ToolTip1.SetToolTip(CBox(UnitBoxes(I) - 1), TipText)
                         Next
                     End If
                 Catch
                 End Try
                 RichTextBox1.Focus()
             Case 1    '入力だとき
-                num5 = TextBox_Num
+                ItemCount = TextBox_Num
                 Try
-                    For num1 = 0 To TextBox_Num - 1
-                        num6 = TBox(num1).Text
+                    For I = 0 To TextBox_Num - 1
+                        UserText = TBox(I).Text
                         Try
-                            For num2 = 0 To 9
+                            For J = 0 To 9
                                 ' Each box accepts up to ten alternative answers in TBAnswers(n,
                                 ' 0..9), and an empty entry never matches. Column 0 is the answer
                                 ' filled in when the entry is wrong.
-                                If TBox(num1).Text = TBAnswers(num1, num2) And Not TBox(num1).Text = "" Then
-                                    Call Check(num1, True) : num3 += 1 : GoTo JumpPoint
+                                If TBox(I).Text = TBAnswers(I, J) And Not TBox(I).Text = "" Then
+                                    Call Check(I, True) : RightCount += 1 : GoTo JumpPoint
                                 End If
                             Next
-                            Call Check(num1, False) : TBox(num1).ForeColor = Color.Red : TBox(num1).Text = TBAnswers(num1, 0)
+                            Call Check(I, False) : TBox(I).ForeColor = Color.Red : TBox(I).Text = TBAnswers(I, 0)
 
                         Catch
                         End Try
-JumpPoint:              TBox(num1).BackColor = Color.White : TBox(num1).ReadOnly = True
-                        num4 = "<<<解答>>>"
-                        For num2 = 0 To 9
-                            If TBAnswers(num1, num2) = "" Then Exit For
-                            num4 = num4 & ControlChars.Cr & "｢" & TBAnswers(num1, num2) & "｣"
+JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = True
+                        TipText = "<<<解答>>>"
+                        For J = 0 To 9
+                            If TBAnswers(I, J) = "" Then Exit For
+                            TipText = TipText & ControlChars.Cr & "｢" & TBAnswers(I, J) & "｣"
                         Next
-                        num4 = num4 & ControlChars.Cr & ControlChars.Cr & "<あなたの答え>" & ControlChars.Cr & "｢" & num6 & "｣"
-                        ToolTip1.SetToolTip(TBox(num1), num4)
+                        TipText = TipText & ControlChars.Cr & ControlChars.Cr & "<あなたの答え>" & ControlChars.Cr & "｢" & UserText & "｣"
+                        ToolTip1.SetToolTip(TBox(I), TipText)
                     Next
                 Catch
                 End Try
             Case 2    '画像だとき
                 Try
-                    For num1 = 0 To 3
-                        Btn(num1).Enabled = False
-                        Call Check(num1, False)
+                    For I = 0 To 3
+                        Btn(I).Enabled = False
+                        Call Check(I, False)
                     Next
                 Catch
                 End Try
                 ' Scoring without clicking a picture counts as no answer: every choice is marked
                 ' wrong, the right one is then marked, and the score is 0 of 1.
                 Call Check(CByte(AnswerNumber - 1), True)
-                num3 = 0 : num5 = 1
+                RightCount = 0 : ItemCount = 1
         End Select
         FMain.ToolBar1.Buttons(3).Enabled = False
         TimerMark.Enabled = True
         ' Whole percent, rounded down. For example, 2 correct of 3 gives Int(66.6…) = 66 points.
-        LabelMark.Text = "" & CStr(Int(100 * (num3 / num5))) & " 点"
+        LabelMark.Text = "" & CStr(Int(100 * (RightCount / ItemCount))) & " 点"
         LabelMark.Visible = True
         ' The result is stored only while the item count for this question is still 0. The first
         ' attempt's score is kept, and re-scoring never replaces it.
         If UserAnswer(PlayNumber - 1, 1) = 0 Then
-            UserAnswer(PlayNumber - 1, 0) = num3
-            UserAnswer(PlayNumber - 1, 1) = num5
+            UserAnswer(PlayNumber - 1, 0) = RightCount
+            UserAnswer(PlayNumber - 1, 1) = ItemCount
         End If
         Timer1.Enabled = False
         Call QuestionExplain()
