@@ -65,16 +65,16 @@ Public Class ClassSystem
 
                 'ﾂｰﾙﾊﾞｰの有効、無効を操作
                 If StrComp(Setting_Dictionary, "") <> 0 Then
-                    FMain.ToolBar1.Buttons(2).Enabled = True
+                    FMain.ToolBarButton3.Enabled = True
                 Else
-                    FMain.ToolBar1.Buttons(2).Enabled = False
+                    FMain.ToolBarButton3.Enabled = False
                 End If
-                FMain.ToolBar1.Buttons(3).Enabled = False
-                FMain.ToolBar1.Buttons(4).Enabled = False
-                FMain.ToolBar1.Buttons(5).Enabled = False
-                FMain.ToolBar1.Buttons(6).Enabled = False
-                FMain.ToolBar1.Buttons(7).Enabled = False
-                FMain.ToolBar1.Buttons(8).Enabled = False
+                FMain.ToolBarButton4.Enabled = False
+                FMain.ToolBarButton5.Enabled = False
+                FMain.ToolBarButton6.Enabled = False
+                FMain.ToolBarButton7.Enabled = False
+                FMain.ToolBarButton8.Enabled = False
+                FMain.ToolBarButton9.Enabled = False
 
                 Dim Counter As Int16
                 ' Questions must be numbered from ques1 without gaps, because the first empty /t
@@ -105,13 +105,13 @@ Public Class ClassSystem
             Setting_Dictionary = Nothing
             Setting_Setfile = Nothing
             Setting_Mode = Nothing
-            FMain.ToolBar1.Buttons(2).Enabled = False
-            FMain.ToolBar1.Buttons(3).Enabled = False
-            FMain.ToolBar1.Buttons(4).Enabled = False
-            FMain.ToolBar1.Buttons(5).Enabled = False
-            FMain.ToolBar1.Buttons(6).Enabled = False
-            FMain.ToolBar1.Buttons(7).Enabled = False
-            FMain.ToolBar1.Buttons(8).Enabled = False
+            FMain.ToolBarButton3.Enabled = False
+            FMain.ToolBarButton4.Enabled = False
+            FMain.ToolBarButton5.Enabled = False
+            FMain.ToolBarButton6.Enabled = False
+            FMain.ToolBarButton7.Enabled = False
+            FMain.ToolBarButton8.Enabled = False
+            FMain.ToolBarButton9.Enabled = False
             FMain.LabelRe.Visible = False
             AMFile = Nothing
             RightFileName = Nothing
@@ -208,9 +208,9 @@ Public Class ClassSystem
             QuizSetting(PlayNumber - 1)
 
             'ﾂｰﾙﾊﾞｰの有効化ﾌﾗｸﾞ
-            FMain.ToolBar1.Buttons(6).Enabled = True
-            FMain.ToolBar1.Buttons(7).Enabled = True
-            FMain.ToolBar1.Buttons(8).Enabled = True
+            FMain.ToolBarButton7.Enabled = True
+            FMain.ToolBarButton8.Enabled = True
+            FMain.ToolBarButton9.Enabled = True
         Else
             ' With no questions, the display is cleared and no question is shown.
             FMain.Timer1.Enabled = False
@@ -236,18 +236,18 @@ Public Class ClassSystem
         FMain.TimerReset()
 
         'ﾂｰﾙﾊﾞｰの有効化ﾌﾗｸﾞ
-        FMain.ToolBar1.Buttons(3).Enabled = True
-        ' Toolbar button 5 is disabled at the last position (QuizNumber = QuizAmount - 1), and
-        ' button 4 at the first.
+        FMain.ToolBarButton4.Enabled = True
+        ' The next button is disabled at the last position (QuizNumber = QuizAmount - 1), and the
+        ' previous button at the first.
         If QuizNumber + 2 > QuizAmount Then
-            FMain.ToolBar1.Buttons(5).Enabled = False
+            FMain.ToolBarButton6.Enabled = False
         Else
-            FMain.ToolBar1.Buttons(5).Enabled = True
+            FMain.ToolBarButton6.Enabled = True
         End If
         If QuizNumber = 0 Then
-            FMain.ToolBar1.Buttons(4).Enabled = False
+            FMain.ToolBarButton5.Enabled = False
         Else
-            FMain.ToolBar1.Buttons(4).Enabled = True
+            FMain.ToolBarButton5.Enabled = True
         End If
 
         'クイズ設定
@@ -557,9 +557,9 @@ Public Class ClassSystem
             Else
 
                 If StrComp(QType, "B") = 0 Or StrComp(QType, "b") = 0 Then
-                    ' Button questions disable toolbar button 3, which was enabled above for every
+                    ' Button questions disable the score button, which was enabled above for every
                     ' question.
-                    FMain.ToolBar1.Buttons(3).Enabled = False
+                    FMain.ToolBarButton4.Enabled = False
                     Module1.Type = 2    'ボタン
                     Dim RNum As Byte
 
@@ -707,13 +707,13 @@ Public Class ClassSystem
             QuizAmount = 0
             UserAnswer = Nothing
             Setting_Dictionary = Nothing
-            FMain.ToolBar1.Buttons(2).Enabled = False
-            FMain.ToolBar1.Buttons(3).Enabled = False
-            FMain.ToolBar1.Buttons(4).Enabled = False
-            FMain.ToolBar1.Buttons(5).Enabled = False
-            FMain.ToolBar1.Buttons(6).Enabled = False
-            FMain.ToolBar1.Buttons(7).Enabled = False
-            FMain.ToolBar1.Buttons(8).Enabled = False
+            FMain.ToolBarButton3.Enabled = False
+            FMain.ToolBarButton4.Enabled = False
+            FMain.ToolBarButton5.Enabled = False
+            FMain.ToolBarButton6.Enabled = False
+            FMain.ToolBarButton7.Enabled = False
+            FMain.ToolBarButton8.Enabled = False
+            FMain.ToolBarButton9.Enabled = False
             FMain.LabelRe.Visible = False
             AMFile = Nothing
             RightFileName = Nothing

@@ -307,16 +307,13 @@ Public Class FormMain
                                 Setting_Setfile = Microsoft.VisualBasic.Left(AMFile, Len(AMFile) - Len(RightFileName)) + Setting_Setfile + "\"
                             End If
                             If Not Setting_Dictionary = "" Then
-                                ' Buttons(2) through Buttons(8) are ToolBarButton3 through
-                                ' ToolBarButton9: dictionary, check, previous, next, HTML export,
-                                ' graph and search.
-                                ToolBar1.Buttons(2).Enabled = True
+                                ToolBarButton3.Enabled = True
                             Else
-                                ToolBar1.Buttons(2).Enabled = False
+                                ToolBarButton3.Enabled = False
                             End If
-                            ToolBar1.Buttons(3).Enabled = False
-                            ToolBar1.Buttons(4).Enabled = False
-                            ToolBar1.Buttons(5).Enabled = False
+                            ToolBarButton4.Enabled = False
+                            ToolBarButton5.Enabled = False
+                            ToolBarButton6.Enabled = False
                             Dim L As Short
                             ' QuizAmount is the number of consecutive questions ques1, ques2 …
                             ' whose text is not empty, counting up to the first empty one. It is
@@ -381,9 +378,9 @@ Public Class FormMain
                             ReDim UserAnswer(QuizAmount - 1, 1)
                             Order = SavedOrder : UserAnswer = SavedAnswers
                             ClassSystem.QuizSetting(CShort(PlayNumber - 1))
-                            ToolBar1.Buttons(6).Enabled = True
-                            ToolBar1.Buttons(7).Enabled = True
-                            ToolBar1.Buttons(8).Enabled = True
+                            ToolBarButton7.Enabled = True
+                            ToolBarButton8.Enabled = True
+                            ToolBarButton9.Enabled = True
                             FilePath = DataPath
                         Else
                             MsgBox("実行しようとしているクイズの問題数が変更されています。実行することができません。", MsgBoxStyle.Critical)
@@ -680,7 +677,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 Call Check(CByte(AnswerNumber - 1), True)
                 RightCount = 0 : ItemCount = 1
         End Select
-        FMain.ToolBar1.Buttons(3).Enabled = False
+        FMain.ToolBarButton4.Enabled = False
         TimerMark.Enabled = True
         ' Whole percent, rounded down. For example, 2 correct of 3 gives Int(66.6…) = 66 points.
         LabelMark.Text = "" & CStr(Int(100 * (RightCount / ItemCount))) & " 点"
@@ -1039,9 +1036,9 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 ReDim UserAnswer(QuizAmount - 1, 1)
                 Order = SavedOrder : UserAnswer = SavedAnswers
                 ClassSystem.QuizSetting(CShort(PlayNumber - 1))
-                ToolBar1.Buttons(6).Enabled = True
-                ToolBar1.Buttons(7).Enabled = True
-                ToolBar1.Buttons(8).Enabled = True
+                ToolBarButton7.Enabled = True
+                ToolBarButton8.Enabled = True
+                ToolBarButton9.Enabled = True
                 FilePath = path
             Else
                 MsgBox("実行しようとしているクイズの問題数が変更されています。実行することができません。", MsgBoxStyle.Critical)
@@ -1115,7 +1112,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
     End Function
 
     Private Sub MenuGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuGraph.Click
-        If ToolBar1.Buttons(7).Enabled = True Then
+        If ToolBarButton8.Enabled = True Then
             Dim FormGraph As New FormGraph
             FormGraph.ShowDialog()
         End If
