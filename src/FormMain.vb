@@ -23,7 +23,7 @@ Public Class FormMain
     Public TFLbl(11) As Label, ListLbl(11) As Label
     Public ModeText As Boolean
     Public ClassSystem As New ClassSystem
-    Public FormPicture, FormVideo, FormSound, FormSentence As Boolean
+    Public PictureOpen, VideoOpen, SoundOpen, SentenceOpen As Boolean
     Public FPicture, FVideo, FSound, FSentence As Form
 
     ''' <summary>
@@ -70,22 +70,22 @@ Public Class FormMain
             ' The open flag is cleared only if Close succeeds; when the window was never opened,
             ' the flag keeps its value.
             FPicture.Close()
-            FormPicture = False
+            PictureOpen = False
         Catch
         End Try
         Try
             FVideo.Close()
-            FormVideo = False
+            VideoOpen = False
         Catch
         End Try
         Try
             FSound.Close()
-            FormSound = False
+            SoundOpen = False
         Catch
         End Try
         Try
             FSentence.Close()
-            FormSentence = False
+            SentenceOpen = False
         Catch
         End Try
         Try
@@ -809,13 +809,11 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
         RichTextBox1.Focus()
         Dim SelectItem As String = OptionList.FocusedItem.Text
         If SelectItem = "画像表示" Then
-            If FormPicture = False Then
-                ' The local form shadows the field of the same name, so Me.FormPicture below is
-                ' the Boolean open flag.
+            If PictureOpen = False Then
                 Dim FormPicture As New FormPicture
                 FormPicture.Show()
                 FormPicture.ShowInTaskbar = False
-                Me.FormPicture = True
+                PictureOpen = True
                 FPicture = FormPicture
             Else
                 Try
@@ -824,19 +822,19 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 End Try
             End If
         ElseIf SelectItem = "動画再生" Then
-            If FormVideo = False Then
+            If VideoOpen = False Then
                 Dim FormVideo As New FormVideo
                 FormVideo.Show()
                 FormVideo.ShowInTaskbar = True
-                Me.FormVideo = True
+                VideoOpen = True
                 FVideo = FormVideo
             End If
         ElseIf SelectItem = "音声再生" Then
-            If FormSound = False Then
+            If SoundOpen = False Then
                 Dim FormSound As New FormSound
                 FormSound.Show()
                 FormSound.ShowInTaskbar = False
-                Me.FormSound = True
+                SoundOpen = True
                 FSound = FormSound
             Else
                 Try
@@ -845,11 +843,11 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 End Try
             End If
         ElseIf SelectItem = "長文表示" Then
-            If FormSentence = False Then
+            If SentenceOpen = False Then
                 Dim FormSentence As New FormSentence
                 FormSentence.Show()
                 FormSentence.ShowInTaskbar = False
-                Me.FormSentence = True
+                SentenceOpen = True
                 FSentence = FormSentence
             Else
                 Try

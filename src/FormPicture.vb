@@ -47,7 +47,7 @@ Public Class FormPicture
     End Sub
 
     Private Sub FormPicture_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        FMain.FormPicture = False
+        FMain.PictureOpen = False
     End Sub
 
 End Class

@@ -22,7 +22,7 @@ Public Class FormSentence
     End Sub
 
     Private Sub FormSentence_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        FMain.FormSentence = False
+        FMain.SentenceOpen = False
     End Sub
 
 End Class

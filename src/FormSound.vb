@@ -100,6 +100,6 @@ Partial Public Class FormSound
     End Sub
 
     Private Sub FormSound_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Closed
-        FMain.FormSound = False
+        FMain.SoundOpen = False
     End Sub
 End Class

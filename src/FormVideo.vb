@@ -45,7 +45,7 @@ Public Class FormVideo
     End Sub
 
     Private Sub FormVideo_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        FMain.FormVideo = False
+        FMain.VideoOpen = False
     End Sub
 
     Private Sub FormVideo_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged

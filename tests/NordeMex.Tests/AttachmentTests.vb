@@ -50,7 +50,7 @@ Public Class AttachmentTests
                    Assert.Equal({Files & "\none.png を表示することができませんでした。"}, Messages.ToArray())
 
                    Pictures.Button1.PerformClick()
-                   Assert.False(FMain.FormPicture)
+                   Assert.False(FMain.PictureOpen)
                    OpenItem("画像表示")
                    Assert.NotSame(Pictures, FMain.FPicture)
                    FMain.FPicture.Close()
@@ -65,7 +65,7 @@ Public Class AttachmentTests
                    Dim Sentence As FormSentence = FMain.FSentence
                    Assert.Equal("長い文章です。", Sentence.RichTextBox1.Text)
                    Sentence.Button1.PerformClick()
-                   Assert.False(FMain.FormSentence)
+                   Assert.False(FMain.SentenceOpen)
                End Sub)
     End Sub
 
@@ -89,7 +89,7 @@ Public Class AttachmentTests
                    WaitFor(Function() Sound.BtnStart.Enabled, 3)
                    Assert.Equal({True, False, False}, State())
                    Sound.Close()
-                   Assert.False(FMain.FormSound)
+                   Assert.False(FMain.SoundOpen)
                End Sub)
     End Sub
 
@@ -116,7 +116,7 @@ Public Class AttachmentTests
                    Video.Width = 400
                    Assert.Equal(300, Video.Height)
                    Video.Close()
-                   Assert.False(FMain.FormVideo)
+                   Assert.False(FMain.VideoOpen)
                End Sub)
     End Sub
 
