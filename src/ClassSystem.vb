@@ -411,7 +411,7 @@ Public Class ClassSystem
 
 
                 '各コンボボックスに選択肢を挿入
-                For Counter = 0 To CInt(NumberOfCbox) - 1
+                For Counter = 0 To NumberOfCbox - 1
                     '選択肢の数を取得
                     For Counter2 = 1 To 20
                         If StrComp(CField(Counter, Counter2), "") = 0 Then Exit For
@@ -435,7 +435,7 @@ Public Class ClassSystem
                         Randomize()
                         ' 101 swaps of two random positions from 0 to Counter2-1 shuffle the
                         ' display order. A group with mode "standard" keeps file order.
-                        For Counter3 As Byte = 0 To 100 Step 1
+                        For Counter3 As Byte = 0 To 100
                             Dim rnd1 As Byte
                             Dim rnd2 As Byte
                             rnd1 = Int(Rnd() * Counter2)
@@ -640,7 +640,7 @@ Public Class ClassSystem
                 ' The earlier score is correct answers over answers, as a whole percentage rounded
                 ' down: 2 of 3 gives 66. It is shown only when the answer count is nonzero, which
                 ' also avoids dividing by zero.
-                FMain.LabelRe.Text = "再挑戦 ( " & CDbl(Int(100 * UserAnswer(QuizNumber, 0) / UserAnswer(QuizNumber, 1))) & " 点" & ")"
+                FMain.LabelRe.Text = "再挑戦 ( " & Int(100 * UserAnswer(QuizNumber, 0) / UserAnswer(QuizNumber, 1)) & " 点" & ")"
             End If
             '補助ボタン
             FMain.OptionList.Items.Clear()
@@ -688,7 +688,7 @@ Public Class ClassSystem
             Try
                 ' A blank, non-numeric or non-positive time falls back to 60. "90" gives 90 and
                 ' "abc" gives 60.
-                TimeLimitNumber = Int(CInt(Time))
+                TimeLimitNumber = CInt(Time)
             Catch
                 TimeLimitNumber = 0
             End Try

@@ -74,7 +74,7 @@ Public Class FormGraph
         If QuizAmount <> 0 Then
             ' The slider's top end is chosen so that the last window of ten ends on the last
             ' question. With 25 questions the range is 0 to 15, and 15 shows questions 16 to 25.
-            Dim iScrollAmount As Short = CShort(QuizAmount - 10)
+            Dim iScrollAmount As Short = QuizAmount - 10
             If iScrollAmount < 0 Then iScrollAmount = 0
             Scroll.Minimum = 0 'Scrollbar設定
             Scroll.Maximum = iScrollAmount
@@ -103,18 +103,18 @@ Public Class FormGraph
                 SumTotal += UserAnswer(X, 1)
                 ' Each question's rate is rounded half up before it is summed, so 2 of 3 gives
                 ' 66.67+0.5, which becomes 67.
-                SumRate = CInt(SumRate + Int(UserAnswer(X, 0) / UserAnswer(X, 1) * 100 + 0.5))
+                SumRate = SumRate + Int(UserAnswer(X, 0) / UserAnswer(X, 1) * 100 + 0.5)
                 Number += 1
             End If
         Next
         If Number <> 0 Then
-            AllRate1 = CInt(Int(SumRate / Number))
+            AllRate1 = Int(SumRate / Number)
             ' This is reached only after some question with a nonzero column 1 was counted.
-            AllRate2 = CInt(Int(SumCorrect / SumTotal * 100 + 0.5))
+            AllRate2 = Int(SumCorrect / SumTotal * 100 + 0.5)
             ' The gauge blends the mean of the per-question rates (weight 2) with the overall rate
             ' (weight 1), at 2.5 px per percent. AllRate is the blank height from the top: 80 and
             ' 50 give (160+50)/3 = 70, 70*2.5 = 175, and 250-175 = 75 px.
-            AllRate = CInt(250 - Int(((AllRate1 * 2) + AllRate2) / 3 * 2.5))
+            AllRate = 250 - Int(((AllRate1 * 2) + AllRate2) / 3 * 2.5)
         Else
             NoQuiz = True
         End If
@@ -143,9 +143,9 @@ Public Class FormGraph
             ' offset.
             iValue = CInt(Labels(sender.TabIndex).Text)
             If iValue >= 1 And iValue <= QuizAmount Then
-                PlayNumber = CShort(iValue)
+                PlayNumber = iValue
                 Dim iSys As New ClassSystem
-                iSys.QuizSetting(CShort(PlayNumber - 1))
+                iSys.QuizSetting(PlayNumber - 1)
             Else
                 MsgBox("予期せぬエラーにより、表示できません。", MsgBoxStyle.Critical)
             End If
@@ -166,11 +166,11 @@ Public Class FormGraph
                 Dim g As Graphics = Pictures(i - 1).CreateGraphics()
                 g.Clear(Color.White)
                 If UserAnswer(i + Scroll.Value - 1, 1) <> 0 Then
-                    Dim temp As Short
+                    Dim BarHeight As Short
                     ' The bar height is 200 times column 0 over column 1, truncated. A value of
                     ' 3/4 gives 150 px, drawn from y=50 down to the base.
-                    temp = CShort(Int((200 * (UserAnswer(i + Scroll.Value - 1, 0) / UserAnswer(i + Scroll.Value - 1, 1)))))
-                    g.FillRectangle(Brushes.Red, 0, 200 - temp, 40, temp)
+                    BarHeight = Int((200 * (UserAnswer(i + Scroll.Value - 1, 0) / UserAnswer(i + Scroll.Value - 1, 1))))
+                    g.FillRectangle(Brushes.Red, 0, 200 - BarHeight, 40, BarHeight)
                 Else
                     ' A question with no count gets a diagonal line instead of a bar.
                     Dim p As New Pen(Color.Black, 3)
@@ -186,9 +186,9 @@ Public Class FormGraph
                 Dim g As Graphics = Pictures(i - 1).CreateGraphics()
                 g.Clear(Color.White)
                 If UserAnswer(i + Scroll.Value - 1, 1) <> 0 Then
-                    Dim Temp As Short
-                    Temp = CShort(Int(200 * (UserAnswer(i + Scroll.Value - 1, 0) / UserAnswer(i + Scroll.Value - 1, 1))))
-                    g.FillRectangle(Brushes.Red, 0, 200 - Temp, 40, Temp)
+                    Dim BarHeight As Short
+                    BarHeight = Int(200 * (UserAnswer(i + Scroll.Value - 1, 0) / UserAnswer(i + Scroll.Value - 1, 1)))
+                    g.FillRectangle(Brushes.Red, 0, 200 - BarHeight, 40, BarHeight)
                 Else
                     Dim p As New Pen(Color.Black, 3)
                     g.DrawLine(p, 0, 0, 40, 210)

@@ -170,8 +170,8 @@ Public Class FormMain
             ' and the mark label below is placed in the same row.
             Randomize()
             For I = 0 To 100
-                Rnd1 = CByte(Int(Rnd() * num))
-                Rnd2 = CByte(Int(Rnd() * num))
+                Rnd1 = Int(Rnd() * num)
+                Rnd2 = Int(Rnd() * num)
                 Dmy = ByteArray(Rnd1) : ByteArray(Rnd1) = ByteArray(Rnd2) : ByteArray(Rnd2) = Dmy
             Next
         End If
@@ -320,7 +320,7 @@ Public Class FormMain
                             ' left unchanged if all 1000 are present.
                             For L = 1 To 1000
                                 Dim Q As String = .Quiz("ques" & L & "/t")
-                                If Q = "" Then QuizAmount = CShort(L - 1) : Exit For
+                                If Q = "" Then QuizAmount = L - 1 : Exit For
                             Next
                         End With
                     Catch
@@ -377,7 +377,7 @@ Public Class FormMain
                             Call ClearControl()
                             ReDim UserAnswer(QuizAmount - 1, 1)
                             Order = SavedOrder : UserAnswer = SavedAnswers
-                            ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+                            ClassSystem.QuizSetting(PlayNumber - 1)
                             ToolBarButton7.Enabled = True
                             ToolBarButton8.Enabled = True
                             ToolBarButton9.Enabled = True
@@ -447,12 +447,12 @@ Public Class FormMain
             PlayNumber -= 1S
             ' PlayNumber is 1-based while QuizSetting takes a 0-based index.
             Dim ClassSystem As New ClassSystem
-            ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+            ClassSystem.QuizSetting(PlayNumber - 1)
         ElseIf e.Button Is ToolBarButton6 Then        '次の問題へ
             Call SoundStart("Click.wav")
             PlayNumber += 1S
             Dim ClassSystem As New ClassSystem
-            ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+            ClassSystem.QuizSetting(PlayNumber - 1)
         ElseIf e.Button Is ToolBarButton7 Then        '結果のHTML出力
             Call SoundStart("Click.wav")
             Dim FormHTML As New FormHTML
@@ -604,10 +604,10 @@ Public Class FormMain
                         For I = 0 To Len(QuizUnit) - 1
                             For J = 0 To Len(QuizUnit) - 1
                                 If CBox(UnitBoxes(I) - 1).Text = UnitAnswers(J) And Not CBox(UnitBoxes(I) - 1).Text = "" Then
-                                    Call Check(CByte(UnitBoxes(I) - 1), True) : RightCount += 1 : UnitAnswers(J) = "" : GoTo JumpHere
+                                    Call Check(UnitBoxes(I) - 1, True) : RightCount += 1 : UnitAnswers(J) = "" : GoTo JumpHere
                                 End If
                             Next
-                            Call Check(CByte(UnitBoxes(I) - 1), False) : CBox(UnitBoxes(I) - 1).ForeColor = Color.Red
+                            Call Check(UnitBoxes(I) - 1, False) : CBox(UnitBoxes(I) - 1).ForeColor = Color.Red
 JumpHere:               Next
                         ' Only when every box has taken its own answer from the pool are the wrong
                         ' (red) boxes given what is left, so a right box later in the unit never
@@ -674,13 +674,13 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 End Try
                 ' Scoring without clicking a picture counts as no answer: every choice is marked
                 ' wrong, the right one is then marked, and the score is 0 of 1.
-                Call Check(CByte(AnswerNumber - 1), True)
+                Call Check(AnswerNumber - 1, True)
                 RightCount = 0 : ItemCount = 1
         End Select
         FMain.ToolBarButton4.Enabled = False
         TimerMark.Enabled = True
         ' Whole percent, rounded down. For example, 2 correct of 3 gives Int(66.6…) = 66 points.
-        LabelMark.Text = "" & CStr(Int(100 * (RightCount / ItemCount))) & " 点"
+        LabelMark.Text = Int(100 * (RightCount / ItemCount)) & " 点"
         LabelMark.Visible = True
         ' The result is stored only while the item count for this question is still 0. The first
         ' attempt's score is kept, and re-scoring never replaces it.
@@ -698,8 +698,8 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
         ChangeData = True
         ' The chosen button is marked wrong first and the right one marked after. When the pick is
         ' correct, the second call replaces the wrong mark with the right one.
-        Call Check(CByte(sender.TabIndex - 1), False)
-        Call Check(CByte(AnswerNumber - 1), True)
+        Call Check(sender.TabIndex - 1, False)
+        Call Check(AnswerNumber - 1, True)
         Dim TrueOrFalse As Byte = 0
         If sender.TabIndex = AnswerNumber Then TrueOrFalse = 1
         Try
@@ -711,7 +711,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
         End Try
         TimerMark.Enabled = True
         ' Picture questions always count as one item, scoring either 0 or 100 points.
-        LabelMark.Text = "" & Int(100 * (TrueOrFalse / 1)) & " 点"
+        LabelMark.Text = 100 * TrueOrFalse & " 点"
         LabelMark.Visible = True
         If UserAnswer(PlayNumber - 1, 1) = 0 Then
             UserAnswer(PlayNumber - 1, 0) = TrueOrFalse
@@ -763,7 +763,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
         If ToolBarButton6.Enabled = True Then
             PlayNumber += 1S
             Dim ClassSystem As New ClassSystem
-            ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+            ClassSystem.QuizSetting(PlayNumber - 1)
         End If
     End Sub
 
@@ -771,7 +771,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
         If ToolBarButton5.Enabled = True Then
             PlayNumber -= 1S
             Dim ClassSystem As New ClassSystem
-            ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+            ClassSystem.QuizSetting(PlayNumber - 1)
         End If
     End Sub
 
@@ -900,11 +900,11 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 ' The limit scales Max by Time10 tenths. For example, Max 30 with Time10 15 gives
                 ' 45 ticks, one per second. Overflow or a non-positive result falls back to a base
                 ' of 60, and anything under 5 becomes 5.
-                Num = CInt(Int(Max * Time10 / 10))
+                Num = Int(Max * Time10 / 10)
             Catch
-                Num = CInt(Int(60 * Time10 / 10))
+                Num = Int(60 * Time10 / 10)
             End Try
-            If Num <= 0 Then Num = CInt(Int(60 * Time10 / 10))
+            If Num <= 0 Then Num = Int(60 * Time10 / 10)
             If Num < 5 Then Num = 5
             TimeBar.Value = 0
             TimeBar.Maximum = Num
@@ -928,7 +928,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
             Try
                 ' Cancelling the box or typing a non-number makes CInt throw, and the search just
                 ' stops.
-                Bango = Int(CInt(InputBox("検索したいクイズの参照番号を入力してください。")))
+                Bango = CInt(InputBox("検索したいクイズの参照番号を入力してください。"))
             Catch
                 Exit Sub
             End Try
@@ -938,9 +938,9 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                     ' A reference number is the question's original number stored in Order. The
                     ' search finds the position that holds it and shows that question.
                     If Order(I) = Bango Then
-                        PlayNumber = CShort(I + 1)
+                        PlayNumber = I + 1
                         Dim ClassSystem As New ClassSystem
-                        ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+                        ClassSystem.QuizSetting(PlayNumber - 1)
                     End If
                 Next
             Else
@@ -953,15 +953,15 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
         If ToolBarButton5.Enabled = True Or ToolBarButton6.Enabled = True Then
             Dim Bango As Integer
             Try
-                Bango = Int(CInt(InputBox("検索したいクイズの問題番号を入力してください。")))
+                Bango = CInt(InputBox("検索したいクイズの問題番号を入力してください。"))
             Catch
                 Exit Sub
             End Try
             If Bango >= 1 And Bango <= QuizAmount Then
                 ' A question number is the position in the current play order, used as it is.
-                PlayNumber = CShort(Bango)
+                PlayNumber = Bango
                 Dim ClassSystem As New ClassSystem
-                ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+                ClassSystem.QuizSetting(PlayNumber - 1)
             Else
                 MsgBox("問題番号が正しくありません。", MsgBoxStyle.Critical)
             End If
@@ -1033,7 +1033,7 @@ JumpPoint:              TBox(I).BackColor = Color.White : TBox(I).ReadOnly = Tru
                 Call ClearControl()
                 ReDim UserAnswer(QuizAmount - 1, 1)
                 Order = SavedOrder : UserAnswer = SavedAnswers
-                ClassSystem.QuizSetting(CShort(PlayNumber - 1))
+                ClassSystem.QuizSetting(PlayNumber - 1)
                 ToolBarButton7.Enabled = True
                 ToolBarButton8.Enabled = True
                 ToolBarButton9.Enabled = True

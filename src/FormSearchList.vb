@@ -22,9 +22,9 @@ Public Class FormSearchList
 
     Private Sub BtnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnShow.Click, ListBox1.DoubleClick
         If ListBox1.SelectedIndex < 0 Then Exit Sub
-        PlayNumber = CShort(Positions(ListBox1.SelectedIndex) + 1)
+        PlayNumber = Positions(ListBox1.SelectedIndex) + 1
         Dim iSys As New ClassSystem
-        iSys.QuizSetting(CShort(PlayNumber - 1))
+        iSys.QuizSetting(PlayNumber - 1)
     End Sub
 
     Private Sub BtnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBack.Click

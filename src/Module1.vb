@@ -17,7 +17,7 @@ Module Module1
     Public Info_Author As String
     Public Info_Trademark As String
     Public Info_Comment As String
-    Public Setting_Mode As Byte = CType(0, Byte)
+    Public Setting_Mode As Byte = 0
     Public Setting_Dictionary As String
     Public Setting_Setfile As String
     Public QuizAmount As Short              '問題の数
