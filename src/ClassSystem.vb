@@ -296,15 +296,15 @@ Public Class ClassSystem
 
             For Counter = 0 To 9
 
-                Dim TempString2 As String
+                Dim PicTag As String
 
-                TempString2 = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/pic" & (Counter + 1))
+                PicTag = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/pic" & (Counter + 1))
 
 
-                If StrComp(TempString2, "") = 0 OrElse InStr(TempString2, ";") = 0 Then
+                If StrComp(PicTag, "") = 0 OrElse InStr(PicTag, ";") = 0 Then
                     Exit For
                 Else
-                    ToolPic(Counter) = TempString2
+                    ToolPic(Counter) = PicTag
                 End If
             Next
 
@@ -325,10 +325,8 @@ Public Class ClassSystem
                 For Counter = 0 To 7
 
                     Try
-                        Dim ChoiceQuestion As String
                         '選択肢の正解番号の取得
-                        ChoiceQuestion = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/a" & CStr(Counter + 1) & "/num")
-                        CField(Counter, 0) = ChoiceQuestion
+                        CField(Counter, 0) = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/a" & CStr(Counter + 1) & "/num")
 
 
                         If StrComp(CField(Counter, 0), "") = 0 Then
@@ -403,11 +401,6 @@ Public Class ClassSystem
                         TBAnswers(Counter, Counter2) = Nothing
                     Next
                 Next
-                For Counter = 0 To 7
-                    For Counter2 = 0 To 9
-                        TBAnswers(Counter, Counter2) = Nothing
-                    Next
-                Next
 
 
                 '各コンボボックスに選択肢を挿入
@@ -465,7 +458,6 @@ Public Class ClassSystem
 
                 '解答単位
                 QuizUnit = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/unit")
-                Unit = ""
                 Unit = QuizUnit
                 If StrComp(QuizUnit, "") = 0 Then
                     UnitMode = False
@@ -511,18 +503,18 @@ Public Class ClassSystem
 
                     Dim root As String
                     root = "ques" & CStr(Order(QuizNumber)) & "/a" & CStr(Counter + 1)
-                    Dim TempString3 As String
-                    TempString3 = QuizXml.Quiz(root)
+                    Dim AnswerText As String
+                    AnswerText = QuizXml.Quiz(root)
 
                     ' A plain /aN value is the single accepted answer. Without it, /aN.1 to /aN.10
                     ' are read as up to ten accepted answers, and the first gap ends them.
-                    If StrComp(TempString3, "") <> 0 Then
-                        TBAnswers(Counter, 0) = TempString3
+                    If StrComp(AnswerText, "") <> 0 Then
+                        TBAnswers(Counter, 0) = AnswerText
                     Else
                         Counter2 = 1
                         Do
-                            TempString3 = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/a" & CStr(Counter + 1) & "." & CStr(Counter2))
-                            If StrComp(TempString3, "") = 0 Then
+                            AnswerText = QuizXml.Quiz("ques" & CStr(Order(QuizNumber)) & "/a" & CStr(Counter + 1) & "." & CStr(Counter2))
+                            If StrComp(AnswerText, "") = 0 Then
                                 ' Missing /a1 and /a1.1 is an error. For a later group it ends the
                                 ' list of answer boxes.
                                 If Counter2 = 1 Then
@@ -536,7 +528,7 @@ Public Class ClassSystem
                                     Exit Do
                                 End If
                             Else
-                                TBAnswers(Counter, Counter2 - 1) = TempString3
+                                TBAnswers(Counter, Counter2 - 1) = AnswerText
                             End If
                             Counter2 = Counter2 + 1
                         Loop While Counter2 <= 10

@@ -15,8 +15,7 @@ Public Class FormSearch
     Private Sub BtnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
         Dim loop1 As Int16
         Dim QuizTypeTemp As String
-        Dim QuizTypeCombo As String
-        Dim temp1, temp2, temp3 As Int16
+        Dim CorrectCount, AskedCount, Rate As Int16
         '
         ReDim SearchNum(0 To QuizAmount - 1)
         For loop1 = 0 To UBound(SearchNum)
@@ -24,40 +23,39 @@ Public Class FormSearch
             ' the filters can run in any order.
             SearchNum(loop1) = 1
             '
-            'temp1=解答数，temp2=発問数，temp3=正答率
-            temp1 = UserAnswer(loop1, 0)
-            temp2 = UserAnswer(loop1, 1)
+            CorrectCount = UserAnswer(loop1, 0)
+            AskedCount = UserAnswer(loop1, 1)
             If CheckBox1.Checked = True Then
                 '正答率条件の指定がある場合、条件から外れているものを抜く
                 If UserAnswer(loop1, 1) <> 0 Then
                     ' Rounds half up to a whole percent, e.g. 2 correct of 3 asked gives 66.67 +
                     ' 0.5, so 67.
-                    temp3 = Int(temp1 / temp2 * 100 + 0.5)
+                    Rate = Int(CorrectCount / AskedCount * 100 + 0.5)
                 End If
-                If (temp3 < RateMore.Value) Or (temp3 > RateLess.Value) Then
+                If (Rate < RateMore.Value) Or (Rate > RateLess.Value) Then
                     SearchNum(loop1) = 0
                 End If
             End If
             If CheckBox3.Checked = True Then
                 '小問数条件の指定がある場合、条件から外れているものを抜く
-                If (temp2 < QuesMore.Value) Or (temp2 > QuesLess.Value) Then
+                If (AskedCount < QuesMore.Value) Or (AskedCount > QuesLess.Value) Then
                     SearchNum(loop1) = 0
                 End If
             End If
             If CheckBox4.Checked = True Then
                 '正解数条件の指定がある場合、条件から外れているものを抜く
-                If (temp1 < AnsMore.Value) Or (temp1 > AnsLess.Value) Then
+                If (CorrectCount < AnsMore.Value) Or (CorrectCount > AnsLess.Value) Then
                     SearchNum(loop1) = 0
                 End If
             End If
             '
             '表示条件グループボックス
             If RadioButton1.Checked = True Then
-                If temp2 <> 0 Then
+                If AskedCount <> 0 Then
                     SearchNum(loop1) = 0
                 End If
             ElseIf RadioButton2.Checked = True Then
-                If temp2 = 0 Then
+                If AskedCount = 0 Then
                     SearchNum(loop1) = 0
                 End If
             End If
@@ -70,18 +68,17 @@ Public Class FormSearch
                 ' Letter codes become 0, 1 or 2 in either case. Any other value must already be
                 ' numeric, because CDbl converts it below.
                 If QuizTypeTemp = "T" Or QuizTypeTemp = "t" Then
-                    QuizTypeTemp = CStr(0)
+                    QuizTypeTemp = "0"
                 End If
                 If QuizTypeTemp = "C" Or QuizTypeTemp = "c" Then
-                    QuizTypeTemp = CStr(1)
+                    QuizTypeTemp = "1"
                 End If
                 If QuizTypeTemp = "B" Or QuizTypeTemp = "b" Then
-                    QuizTypeTemp = CStr(2)
+                    QuizTypeTemp = "2"
                 End If
                 ' With no item picked, Text is empty, no case matches, and the type filter clears
                 ' nothing.
-                QuizTypeCombo = ComboBox1.Text
-                Select Case QuizTypeCombo
+                Select Case ComboBox1.Text
                     Case "記述問題"
                         If CDbl(QuizTypeTemp) = 1 Or CDbl(QuizTypeTemp) = 2 Then
                             SearchNum(loop1) = 0

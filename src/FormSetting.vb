@@ -45,7 +45,6 @@ Partial Public Class FormSetting
     End Sub
 
     Private Sub BtnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOK.Click
-        Dim flag As Boolean = True
         Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System")
         SoundMode = CheckBoxSound.Checked
         If CheckBoxSound.Checked Then
@@ -63,12 +62,12 @@ Partial Public Class FormSetting
         Next
         regKey.Close()
         regKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\QFont")
-        If QFont.Bold = flag Then
+        If QFont.Bold Then
             regKey.SetValue("Bold", "TRUE")
         Else
             regKey.SetValue("Bold", "FALSE")
         End If
-        If QFont.Italic = flag Then
+        If QFont.Italic Then
             regKey.SetValue("Italic", "TRUE")
         Else
             regKey.SetValue("Italic", "FALSE")
@@ -79,12 +78,12 @@ Partial Public Class FormSetting
         regKey.SetValue("Size", CStr(QFont.SizeInPoints))
         regKey.Close()
         regKey = Registry.CurrentUser.CreateSubKey("Software\Galvalio Software\Nordemex\System\SFont")
-        If SFont.Bold = flag Then
+        If SFont.Bold Then
             regKey.SetValue("Bold", "TRUE")
         Else
             regKey.SetValue("Bold", "FALSE")
         End If
-        If SFont.Italic = flag Then
+        If SFont.Italic Then
             regKey.SetValue("Italic", "TRUE")
         Else
             regKey.SetValue("Italic", "FALSE")

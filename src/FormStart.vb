@@ -188,7 +188,6 @@ Partial Public Class FormStart
 
         fm = New FormMain
         fm.Show()
-        Exit Sub
     End Sub
 
     Private Sub FormStart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
