@@ -24,8 +24,8 @@ Public Class ClassXML
                 ' encrypted file, so the password dialog opens.
                 ModulePassword.Doc.LoadXml(ReadTextFile(Module1.AMFile))
             Catch
-                Dim a As New FormPassword()
-                a.ShowDialog()
+                Dim PassForm As New FormPassword()
+                PassForm.ShowDialog()
                 If PassFormOK = True Then
                     Try
                         ModulePassword.Doc.LoadXml(DecryptFile(Module1.AMFile, FilePassword))

@@ -22,28 +22,28 @@ Partial Public Class FormSound
         Me.BtnStop.Enabled = False
 
         'ファイルを開く
-        Dim s As String
-        Dim b As String
-        s = Module1.Setting_Setfile & ModulePassword.ToolSound
+        Dim SoundPath As String
+        Dim Tail4 As String
+        SoundPath = Module1.Setting_Setfile & ModulePassword.ToolSound
         ' Extension check uses the last 4 and last 5 characters, in any case: "song.MID" gives
         ' ".MID", "song.midi" gives ".midi".
-        b = Microsoft.VisualBasic.Right(s, 4)
+        Tail4 = Microsoft.VisualBasic.Right(SoundPath, 4)
 
-        Dim d As String
-        d = Microsoft.VisualBasic.Right(s, 5)
+        Dim Tail5 As String
+        Tail5 = Microsoft.VisualBasic.Right(SoundPath, 5)
 
-        If Mid(b, 1, 1) = "." And (Mid(b, 2, 1) = "M" Or Mid(b, 2, 1) = "m") And (Mid(b, 3, 1) = "I" Or Mid(b, 3, 1) = "i") And (Mid(b, 4, 1) = "D" Or Mid(b, 4, 1) = "d") Then
+        If Mid(Tail4, 1, 1) = "." And (Mid(Tail4, 2, 1) = "M" Or Mid(Tail4, 2, 1) = "m") And (Mid(Tail4, 3, 1) = "I" Or Mid(Tail4, 3, 1) = "i") And (Mid(Tail4, 4, 1) = "D" Or Mid(Tail4, 4, 1) = "d") Then
             Microsoft.VisualBasic.MsgBox("このアプリケーションは、MIDIファイルには対応していません。", MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If Mid(d, 1, 1) = "." And (Mid(d, 2, 1) = "M" Or Mid(d, 2, 1) = "m") And (Mid(d, 3, 1) = "I" Or Mid(d, 3, 1) = "i") And (Mid(d, 4, 1) = "D" Or Mid(d, 4, 1) = "d") And (Mid(d, 5, 1) = "I" Or Mid(d, 5, 1) = "i") Then
+        If Mid(Tail5, 1, 1) = "." And (Mid(Tail5, 2, 1) = "M" Or Mid(Tail5, 2, 1) = "m") And (Mid(Tail5, 3, 1) = "I" Or Mid(Tail5, 3, 1) = "i") And (Mid(Tail5, 4, 1) = "D" Or Mid(Tail5, 4, 1) = "d") And (Mid(Tail5, 5, 1) = "I" Or Mid(Tail5, 5, 1) = "i") Then
             Microsoft.VisualBasic.MsgBox("このアプリケーションは、MIDIファイルには対応していません。", MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical)
             Exit Sub
         End If
 
         Try
-            ourAudio = New Microsoft.DirectX.AudioVideoPlayback.Audio(s)
+            ourAudio = New Microsoft.DirectX.AudioVideoPlayback.Audio(SoundPath)
         Catch
                 Exit Sub
         End Try

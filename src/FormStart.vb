@@ -121,7 +121,7 @@ Partial Public Class FormStart
 
     Dim bBold, bItalic As Boolean
     Dim szSetName As String
-    Dim uiSetSize As Single
+    Dim fSetSize As Single
 
 
         AppFile = CurDir()
@@ -144,10 +144,10 @@ Partial Public Class FormStart
         bBold = RegKey.GetValue("Bold", "TRUE")
         bItalic = RegKey.GetValue("Italic", "FALSE")
         szSetName = RegKey.GetValue("Name", "MS UI Gothic")
-        uiSetSize = RegKey.GetValue("Size", "15.75")
+        fSetSize = RegKey.GetValue("Size", "15.75")
         ' The font is built plain first. Bold and Italic are then OR'd into its style so both can
         ' apply together.
-        QuestionFont = New Font(szSetName, uiSetSize)
+        QuestionFont = New Font(szSetName, fSetSize)
         If bBold Then
             QuestionFont = New Font(QuestionFont, QuestionFont.Style Or FontStyle.Bold)
         End If
@@ -161,8 +161,8 @@ Partial Public Class FormStart
         bBold = RegKey.GetValue("Bold", "FALSE")
         bItalic = RegKey.GetValue("Italic", "FALSE")
         szSetName = RegKey.GetValue("Name", "MS UI Gothic")
-        uiSetSize = RegKey.GetValue("Size", "15.75")
-        LongSentenceFont = New Font(szSetName, uiSetSize)
+        fSetSize = RegKey.GetValue("Size", "15.75")
+        LongSentenceFont = New Font(szSetName, fSetSize)
         If bBold Then
             LongSentenceFont = New Font(LongSentenceFont, LongSentenceFont.Style Or FontStyle.Bold)
         End If

@@ -11,9 +11,9 @@ Public Class FormVideo
 
     Private Sub FormVideo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim stv As String = Setting_Setfile & ToolVideo
+        Dim VideoPath As String = Setting_Setfile & ToolVideo
         Try
-            ourVideo = New Video(stv)
+            ourVideo = New Video(VideoPath)
             ourVideo.Owner = Me
 
         Catch
@@ -23,7 +23,7 @@ Public Class FormVideo
             VWidth = ourVideo.Size.Width
             VHeight = ourVideo.Size.Height
         Catch
-            MsgBox(stv & " を再生することができませんでした。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            MsgBox(VideoPath & " を再生することができませんでした。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Me.Close()
         End Try
 
